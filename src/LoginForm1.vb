@@ -10,7 +10,7 @@ Public Class LoginForm1
         Try
             Dim filename As String = ("C:\usedserials.txt")
             Using client As New System.Net.WebClient
-                client.DownloadFile("http://serials.example/usedserials.txt", filename)
+                client.DownloadFile(My.Settings.SerialsUrl & "usedserials.txt", filename)
             End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -18,7 +18,7 @@ Public Class LoginForm1
         Try
             Dim filename As String = ("C:\allowedserials.txt")
             Using client As New System.Net.WebClient
-                client.DownloadFile("http://serials.example/allowedserials.txt", filename)
+                client.DownloadFile(My.Settings.SerialsUrl & "allowedserials.txt", filename)
             End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -26,13 +26,13 @@ Public Class LoginForm1
         Dim oRead As IO.StreamReader
         Dim oRead2 As IO.StreamReader
 
-        oRead = File.OpenText("c:\usedserials.txt")
+        oRead = File.OpenText("C:\usedserials.txt")
         While oRead.Peek <> -1
             text1 = text1 + oRead.ReadLine() + Chr(13) + Chr(10)
         End While
         oRead.Close()
         Try
-            oRead = IO.File.OpenText("c:\usedserials.txt")
+            oRead = IO.File.OpenText("C:\usedserials.txt")
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -46,13 +46,13 @@ Public Class LoginForm1
         End While
         '2ND TRY READ ALLOWED SERIALS
 
-        oRead2 = File.OpenText("c:\allowedserials.txt")
+        oRead2 = File.OpenText("C:\allowedserials.txt")
         While oRead.Peek <> -1
             text2 = text2 + oRead2.ReadLine() + Chr(13) + Chr(10)
         End While
         oRead2.Close()
         Try
-            oRead2 = IO.File.OpenText("c:\allowedserials.txt")
+            oRead2 = IO.File.OpenText("C:\allowedserials.txt")
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -91,7 +91,7 @@ Public Class LoginForm1
             End If
         End If
         oRead.Close()
-        File.Delete("C:/allowedserials.txt")
+        File.Delete("C:\allowedserials.txt")
         Dim path As String
         path = "C:\usedserials.txt"
 
@@ -99,15 +99,15 @@ Public Class LoginForm1
             Dim objWriteFile = New StreamWriter(path, True)
             objWriteFile.WriteLine(PasswordTextBox.Text)
             objWriteFile.Close()
-            Dim ftpRequest As FtpWebRequest = WebRequest.Create("ftp://serials.example/serials.example/usedserials.txt")
+            Dim ftpRequest As FtpWebRequest = WebRequest.Create(My.Settings.SerialsFtpUrl & "usedserials.txt")
             ftpRequest.Credentials = New NetworkCredential("FTP_USER_PLACEHOLDER", "FTP_PASSWORD_PLACEHOLDER")
             ftpRequest.Method = WebRequestMethods.Ftp.UploadFile
-            Dim data() As Byte = IO.File.ReadAllBytes("c:\usedserials.txt")
+            Dim data() As Byte = IO.File.ReadAllBytes("C:\usedserials.txt")
             Dim stream As Stream = ftpRequest.GetRequestStream()
             stream.Write(data, 0, data.Length)
             stream.Close()
             stream.Dispose()
-            File.Delete("C:/usedserials.txt")
+            File.Delete("C:\usedserials.txt")
         End If
     End Sub
 

@@ -43,6 +43,24 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://serials.example/")>  _
+        Public ReadOnly Property SerialsUrl() As String
+            Get
+                Return CType(Me("SerialsUrl"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("ftp://serials.example/serials.example/")>  _
+        Public ReadOnly Property SerialsFtpUrl() As String
+            Get
+                Return CType(Me("SerialsFtpUrl"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
