@@ -28,7 +28,7 @@ Public Class LoginForm1
 
         oRead = File.OpenText("C:\usedserials.txt")
         While oRead.Peek <> -1
-            text1 = text1 + oRead.ReadLine() + Chr(13) + Chr(10)
+            text1 = text1 + oRead.ReadLine() + vbCrLf
         End While
         oRead.Close()
         Try
@@ -48,7 +48,7 @@ Public Class LoginForm1
 
         oRead2 = File.OpenText("C:\allowedserials.txt")
         While oRead.Peek <> -1
-            text2 = text2 + oRead2.ReadLine() + Chr(13) + Chr(10)
+            text2 = text2 + oRead2.ReadLine() + vbCrLf
         End While
         oRead2.Close()
         Try
